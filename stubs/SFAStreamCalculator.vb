@@ -1,8 +1,6 @@
 ' Stand-in for the SFAStreamCalculator gas-property library: a small Peng-Robinson equation of
 ' state with van der Waals mixing, a water drop-out flash and the gas-phase properties that the
 ' program reads. Pressures are in atm and temperatures in K.
-Imports System.IO
-
 Namespace SFAStreamCalculator
 
     Public Class NumericalParameters
@@ -186,10 +184,10 @@ Namespace SFAStreamCalculator
         End Function
 
         ''' <summary>
-        ''' Cp and Cv (J/mol/K) and the molar volume (m3/mol) at T and P, from the ideal-gas Cp and
-        ''' the equation's departure terms.
+        ''' Cp and Cv (J/mol/K) at T and P, from the ideal-gas Cp and the equation's departure terms,
+        ''' with the molar volume (m3/mol) and (dP/dv) at constant T.
         ''' </summary>
-        Private Sub HeatCapacities(T As Double, P As Double, ByRef Cp As Double, ByRef Cv As Double, ByRef v As Double)
+        Private Sub HeatCapacities(T As Double, P As Double, ByRef Cp As Double, ByRef Cv As Double, ByRef v As Double, ByRef dPdv As Double)
             Dim a, b As Double
             MixtureAB(T, a, b)
             v = Compressibility(T, P) * R * T / (P * PaPerAtm)
@@ -197,7 +195,7 @@ Namespace SFAStreamCalculator
             Dim dadT = (MixtureA(T + 0.01) - MixtureA(T - 0.01)) / 0.02
             Dim den = v ^ 2 + 2.0# * b * v - b ^ 2
             Dim dPdT = R / (v - b) - dadT / den
-            Dim dPdv = -R * T / (v - b) ^ 2 + a * (2.0# * v + 2.0# * b) / den ^ 2
+            dPdv = -R * T / (v - b) ^ 2 + a * (2.0# * v + 2.0# * b) / den ^ 2
             Cv = IdealCp(T) - R + T * d2adT2 / (2.0# * Sqrt2 * b) * Math.Log((v + (1.0# + Sqrt2) * b) / (v + (1.0# - Sqrt2) * b))
             Cp = Cv - T * dPdT ^ 2 / dPdv
         End Sub
@@ -210,8 +208,8 @@ Namespace SFAStreamCalculator
 
         Public ReadOnly Property GasCpCvRatio As Double
             Get
-                Dim Cp, Cv, v As Double
-                HeatCapacities(CalculationTemperature, CalculationPressure, Cp, Cv, v)
+                Dim Cp, Cv, v, dPdv As Double
+                HeatCapacities(CalculationTemperature, CalculationPressure, Cp, Cv, v, dPdv)
                 Return Cp / Cv
             End Get
         End Property
@@ -234,12 +232,8 @@ Namespace SFAStreamCalculator
         ''' </summary>
         Public ReadOnly Property GasSoundSpeed As Double
             Get
-                Dim T = CalculationTemperature, P = CalculationPressure
-                Dim Cp, Cv, v As Double
-                HeatCapacities(T, P, Cp, Cv, v)
-                Dim a, b As Double
-                MixtureAB(T, a, b)
-                Dim dPdv = -R * T / (v - b) ^ 2 + a * (2.0# * v + 2.0# * b) / (v ^ 2 + 2.0# * b * v - b ^ 2) ^ 2
+                Dim Cp, Cv, v, dPdv As Double
+                HeatCapacities(CalculationTemperature, CalculationPressure, Cp, Cv, v, dPdv)
                 Return Math.Sqrt(-v ^ 2 * dPdv * Cp / Cv / (MolarMass() / 1000.0#))
             End Get
         End Property
@@ -253,8 +247,8 @@ Namespace SFAStreamCalculator
             Dim S1 = Entropy(T1, p1)
             Dim T2 = T1
             For i = 1 To NumericalParameters.IterationMaximumNumber
-                Dim Cp, Cv, v As Double
-                HeatCapacities(T2, p2, Cp, Cv, v)
+                Dim Cp, Cv, v, dPdv As Double
+                HeatCapacities(T2, p2, Cp, Cv, v, dPdv)
                 Dim dT = (Entropy(T2, p2) - S1) / (Cp / T2)
                 T2 -= dT
                 If Math.Abs(dT / T2) < NumericalParameters.ConvergenceCriterion Then

@@ -1,5 +1,3 @@
-Imports System.Runtime.ExceptionServices
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
@@ -42,7 +40,7 @@ Public Class FormTests
         timer.Start()
         click()
         timer.Dispose()
-        If failure IsNot Nothing Then ExceptionDispatchInfo.Capture(failure).Throw()
+        If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
         Assert.True(bShown, "No modal form opened.")
     End Sub
 

@@ -135,6 +135,10 @@ Namespace SFAStreamCalculator
             Return a
         End Function
 
+        Private Function MixtureDaDT(T As Double) As Double
+            Return (MixtureA(T + 0.01) - MixtureA(T - 0.01)) / 0.02
+        End Function
+
         ''' <summary>
         ''' The gas root of the cubic, by Newton steps from 1 + B, above every root.
         ''' </summary>
@@ -177,7 +181,7 @@ Namespace SFAStreamCalculator
             Next
             Dim a, b As Double
             MixtureAB(T, a, b)
-            Dim dadT = (MixtureA(T + 0.01) - MixtureA(T - 0.01)) / 0.02
+            Dim dadT = MixtureDaDT(T)
             Dim Z = Compressibility(T, P)
             Dim BB = b * P * PaPerAtm / (R * T)
             Return S + R * Math.Log(Z - BB) + dadT / (2.0# * Sqrt2 * b) * Math.Log((Z + (1.0# + Sqrt2) * BB) / (Z + (1.0# - Sqrt2) * BB))
@@ -192,7 +196,7 @@ Namespace SFAStreamCalculator
             MixtureAB(T, a, b)
             v = Compressibility(T, P) * R * T / (P * PaPerAtm)
             Dim d2adT2 = (MixtureA(T + 0.5) - 2.0# * a + MixtureA(T - 0.5)) / 0.25
-            Dim dadT = (MixtureA(T + 0.01) - MixtureA(T - 0.01)) / 0.02
+            Dim dadT = MixtureDaDT(T)
             Dim den = v ^ 2 + 2.0# * b * v - b ^ 2
             Dim dPdT = R / (v - b) - dadT / den
             dPdv = -R * T / (v - b) ^ 2 + a * (2.0# * v + 2.0# * b) / den ^ 2

@@ -253,6 +253,9 @@ Public Class CompareLiteDetailedForm
                 Application.DoEvents()
                 If bEscapekeyPressed Then
                     txtReport1.Text = "Process canceled."
+                    AppHost.MainForms.MainForm.optLite.Checked = LiteCalculationMethod
+                    AppHost.MainForms.MainForm.optDetailed.Checked = Not AppHost.MainForms.MainForm.optLite.Checked
+                    ProgressBar1.Visible = False
                     cmdUpdate.Enabled = True
                     cmdUpdate.Text = "Compare"
                     Exit Sub
@@ -278,6 +281,9 @@ Public Class CompareLiteDetailedForm
                 Application.DoEvents()
                 If bEscapekeyPressed Then
                     txtReport1.Text = "Process canceled."
+                    AppHost.MainForms.MainForm.optLite.Checked = LiteCalculationMethod
+                    AppHost.MainForms.MainForm.optDetailed.Checked = Not AppHost.MainForms.MainForm.optLite.Checked
+                    ProgressBar1.Visible = False
                     cmdUpdate.Enabled = True
                     cmdUpdate.Text = "Compare"
                     Exit Sub
@@ -482,16 +488,17 @@ Public Class CompareLiteDetailedForm
     End Function
     Private Sub GetNewResults(tempCalc As SFAStreamCalculator.SFAStreamCalculator, pres As Double, temp As Double, ByRef Z As Double, ByRef CpCv As Double, ByRef GasN As Double, ByRef Density As Double, ByRef zSoS As Double)
         If AppSettings.bCompoundsIsDry Then
-            tempCalc.SetWetCompoundAmounts(AppSettings.sCompoundVals)
-        Else
             tempCalc.SetDryCompoundAmounts(AppSettings.sCompoundVals)
+        Else
+            tempCalc.SetWetCompoundAmounts(AppSettings.sCompoundVals)
         End If
         ' Humidity is applied only when the last entry of cmbRelHumidity is not selected and its
         ' value is above zero. The lite routine takes a fraction, e.g. 50 becomes 0.5.
         If AppHost.MainForms.MainForm.cmbRelHumidity.SelectedIndex <> (AppHost.MainForms.MainForm.cmbRelHumidity.Items.Count - 1) AndAlso Val(AppHost.MainForms.MainForm.cmbRelHumidity.Text) > 0.0# Then
             If AppHost.MainForms.MainForm.optDetailed.Checked Then
                 If Not AppHost.MainForms.MainForm.SetMixtureToAirSatContDetailed(tempCalc, temp, pres, Val(AppHost.MainForms.MainForm.cmbRelHumidity.Text)) Then
-
+                    Z = 999999 : CpCv = 999999 : GasN = 999999 : Density = 999999 : zSoS = 999999
+                    Exit Sub
                 End If
 
             Else

@@ -60,10 +60,14 @@ Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' The saved dry amounts scaled to 100 less the water percent, the water appended.
+    ''' The saved dry amounts, without any saved water, scaled to 100 less the water percent, the
+    ''' water appended.
     ''' </summary>
     Private Sub SetWetAmounts(calc As SFAStreamCalculator.SFAStreamCalculator, waterPercent As Double)
-        Dim fAmounts = sCompoundVals.Split(","c).Select(Function(s) Double.Parse(s, CultureInfo.InvariantCulture) * (100.0# - waterPercent) / 100.0#)
+        Dim fDry = sCompoundVals.Split(","c).Select(Function(s) Double.Parse(s, CultureInfo.InvariantCulture)).ToList()
+        If Not bCompoundsIsDry Then fDry.RemoveAt(fDry.Count - 1)
+        Dim fDryTotal = fDry.Sum()
+        Dim fAmounts = fDry.Select(Function(v) v * (100.0# - waterPercent) / fDryTotal)
         calc.SetWetCompoundAmounts(String.Join(",", fAmounts.Concat({waterPercent}).Select(Function(v) v.ToString("R", CultureInfo.InvariantCulture))))
     End Sub
 

@@ -16,6 +16,7 @@ Public Class FormTests
     Public Sub Dispose() Implements IDisposable.Dispose
         If IO.Directory.Exists(sAppData) Then IO.Directory.Delete(sAppData, True)
         ConvergenceCriterion = 0.000001 : IterationMaximumNumber = 50 : MinimumGasPercent = 0.5
+        AppSettings.bCompoundsIsDry = True : AppSettings.sCompoundVals = "90,5,2,0.5,0.5,0.2,1,0.8"
     End Sub
 
     ''' <summary>
@@ -108,6 +109,8 @@ Public Class FormTests
     <Fact>
     Public Sub CompareFillsBothReportsAndGivesBackTheMethod()
         AppHost.MainForms.MainForm.optDetailed.Checked = True
+        ' From 100 psiG up, water at 50 % humidity stays vapour at every point.
+        Dim setUp = Sub(compare As CompareLiteDetailedForm) compare.ucMinPress.ReturnValue = 100
         Compare("50", Sub(compare)
                           For Each report In Reports
                               Dim text = report.Box(compare)
@@ -116,9 +119,13 @@ Public Class FormTests
                               Assert.Equal(iComparable, {"Number of Excellent", "Number of OK", "Number of Poor"}.Sum(Function(label) ReportCount(text, report.Title, label)))
                           Next
                           Assert.True(compare.cmdRawData.Enabled)
-                      End Sub)
+                      End Sub, setUp)
         Assert.True(AppHost.MainForms.MainForm.optDetailed.Checked)
         Assert.False(AppHost.MainForms.MainForm.optLite.Checked)
+
+        ' A saved composition that is not dry ends with its water.
+        AppSettings.bCompoundsIsDry = False : AppSettings.sCompoundVals = "89,5,2,0.5,0.5,0.2,1,0.8,1"
+        Compare("50", Sub(compare) Assert.Equal(100, ReportCount(compare.txtReport1.Text, "Gas Compressibility", "Number of comparable points")), setUp)
     End Sub
 
     <Fact>
@@ -160,17 +167,18 @@ Public Class FormTests
 
     <Fact>
     Public Sub EachPropertyIsGradedExcellentOkOrPoor()
-        ' 300 °F at 50 psiG and 100 % humidity: the Detailed pass leaves the gas dry, while the
-        ' Lite pass saturates it, so the properties differ by different amounts.
-        Compare("100", Sub(compare)
-                           Assert.Equal(100, ReportCount(compare.txtReport2.Text, "Density Report", "Number of Excellent"))
-                           Assert.Equal(100, ReportCount(compare.txtReport1.Text, "Gas Compressibility", "Number of OK"))
-                           Assert.Equal(100, ReportCount(compare.txtReport1.Text, "Gas CpCv Report", "Number of Poor"))
-                       End Sub,
-                       Sub(compare)
-                           compare.ucMinTemp.ReturnValue = 300 : compare.ucMaxTemp.ReturnValue = 300
-                           compare.ucMinPress.ReturnValue = 50 : compare.ucMaxPress.ReturnValue = 50
-                       End Sub)
+        ' 40 °F at 800 psiG with a convergence criterion so loose that the Lite pass stops after one
+        ' step on the compressibility, so the properties differ by different amounts.
+        ConvergenceCriterion = 1
+        Compare("10", Sub(compare)
+                          Assert.Equal(100, ReportCount(compare.txtReport2.Text, "Speed of Sound Report", "Number of Excellent"))
+                          Assert.Equal(100, ReportCount(compare.txtReport1.Text, "Gas CpCv Report", "Number of OK"))
+                          Assert.Equal(100, ReportCount(compare.txtReport1.Text, "Gas Compressibility", "Number of Poor"))
+                      End Sub,
+                      Sub(compare)
+                          compare.ucMinTemp.ReturnValue = 40 : compare.ucMaxTemp.ReturnValue = 40
+                          compare.ucMinPress.ReturnValue = 800 : compare.ucMaxPress.ReturnValue = 800
+                      End Sub)
     End Sub
 
     <Fact>
@@ -189,10 +197,12 @@ Public Class FormTests
 
     <Fact>
     Public Sub EscapeCancelsACompare()
+        AppHost.MainForms.MainForm.optLite.Checked = True
         Compare("50", Sub(compare)
                           Assert.Equal("Process canceled.", compare.txtReport1.Text)
                           Assert.False(compare.cmdRawData.Enabled)
                           Assert.True(compare.cmdUpdate.Enabled)
+                          Assert.False(compare.ProgressBar1.Visible)
                       End Sub,
                       Sub(compare)
                           compare.cmbNumPoints.SelectedIndex = 2
@@ -203,6 +213,8 @@ Public Class FormTests
                                                  End Sub
                           timer.Start()
                       End Sub)
+        Assert.True(AppHost.MainForms.MainForm.optLite.Checked)
+        Assert.False(AppHost.MainForms.MainForm.optDetailed.Checked)
     End Sub
 
     <Fact>

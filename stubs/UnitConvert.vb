@@ -24,11 +24,9 @@ Namespace UnitConversion
         ''' </summary>
         Private Shared ReadOnly Units As New Dictionary(Of String, [Enum]) From {
             {"°F", TemperatureUnit.DegreeFahrenheit}, {"DEGF", TemperatureUnit.DegreeFahrenheit},
-            {"°C", TemperatureUnit.DegreeCelsius}, {"DEGC", TemperatureUnit.DegreeCelsius},
-            {"°R", TemperatureUnit.DegreeRankine}, {"DEGR", TemperatureUnit.DegreeRankine},
-            {"K", TemperatureUnit.Kelvin},
+            {"°C", TemperatureUnit.DegreeCelsius}, {"K", TemperatureUnit.Kelvin},
             {"PSIG", PressureUnit.PoundForcePerSquareInch}, {"PSIA", PressureUnit.PoundForcePerSquareInch},
-            {"ATM", PressureUnit.Atmosphere}, {"BAR", PressureUnit.Bar}, {"KPA", PressureUnit.Kilopascal}}
+            {"ATM", PressureUnit.Atmosphere}, {"KPA", PressureUnit.Kilopascal}}
 
         Public Sub New()
             Controls.Add(lblUnit)

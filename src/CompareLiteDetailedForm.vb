@@ -140,9 +140,6 @@ Public Class CompareLiteDetailedForm
         Dim LiteCalculationMethod As Boolean
         Dim i As Integer
         Dim ctrConverge As Integer
-        Dim startTime As DateTime
-        Dim spanTime As TimeSpan
-        Dim eTime As Single
         Dim ZCompAbsDiff As Integer
         Dim CpCvCompAbsDiff As Integer
         Dim GasNCompAbsDiff As Integer
@@ -155,9 +152,6 @@ Public Class CompareLiteDetailedForm
         Dim sDensreport As String
         Dim sSoSreport As String
 
-        startTime = System.DateTime.Now
-        spanTime = startTime.Subtract(System.DateTime.Today)
-        eTime = CType(spanTime.TotalSeconds / 60, Single)
 
         Dim tempCalc As SFAStreamCalculator.SFAStreamCalculator = New SFAStreamCalculator.SFAStreamCalculator
         ' Raw data stays disabled until a run finishes, so a copy never mixes new lists with old

@@ -152,7 +152,6 @@ Public Class CompareLiteDetailedForm
         Dim sDensreport As String
         Dim sSoSreport As String
 
-
         Dim tempCalc As SFAStreamCalculator.SFAStreamCalculator = New SFAStreamCalculator.SFAStreamCalculator
         ' Raw data stays disabled until a run finishes, so a copy never mixes new lists with old
         ' Diffs arrays.
@@ -360,10 +359,10 @@ Public Class CompareLiteDetailedForm
 
         sZreport = "Gas Compressibility (Z-value) Report" & vbNewLine & vbNewLine
         ' Counts only points where both models returned values for this property.
-        sZreport = sZreport & "Number of comparable points: " & ZCompAbsDiff & Chr(13) & Chr(10)
-        sZreport = sZreport & "Number of Excellent Points (0-" & fpercExcellent & "% difference): " & fNumExcellent & Chr(13) & Chr(10)
-        sZreport = sZreport & "Number of OK Points (" & fpercExcellent + 1.0# & "-" & fpercPoor & "% difference): " & fNumOK & Chr(13) & Chr(10)
-        sZreport = sZreport & "Number of Poor Points (" & fpercPoor + 1.0# & "+% difference): " & fNumPoor & Chr(13) & Chr(10)
+        sZreport = sZreport & "Number of comparable points: " & ZCompAbsDiff & vbNewLine
+        sZreport = sZreport & "Number of Excellent Points (0-" & fpercExcellent & "% difference): " & fNumExcellent & vbNewLine
+        sZreport = sZreport & "Number of OK Points (" & fpercExcellent + 1.0# & "-" & fpercPoor & "% difference): " & fNumOK & vbNewLine
+        sZreport = sZreport & "Number of Poor Points (" & fpercPoor + 1.0# & "+% difference): " & fNumPoor & vbNewLine
 
         txtReport1.Text = sZreport & vbNewLine & vbNewLine
 
@@ -383,10 +382,10 @@ Public Class CompareLiteDetailedForm
         Next
 
         sCpCvreport = "Gas CpCv Report" & vbNewLine & vbNewLine
-        sCpCvreport = sCpCvreport & "Number of comparable points: " & CpCvCompAbsDiff & Chr(13) & Chr(10)
-        sCpCvreport = sCpCvreport & "Number of Excellent Points (0-" & fpercExcellent & "% difference): " & fNumExcellent & Chr(13) & Chr(10)
-        sCpCvreport = sCpCvreport & "Number of OK Points (" & fpercExcellent + 1.0# & "-" & fpercPoor & "% difference): " & fNumOK & Chr(13) & Chr(10)
-        sCpCvreport = sCpCvreport & "Number of Poor Points (" & fpercPoor + 1.0# & "+% difference): " & fNumPoor & Chr(13) & Chr(10)
+        sCpCvreport = sCpCvreport & "Number of comparable points: " & CpCvCompAbsDiff & vbNewLine
+        sCpCvreport = sCpCvreport & "Number of Excellent Points (0-" & fpercExcellent & "% difference): " & fNumExcellent & vbNewLine
+        sCpCvreport = sCpCvreport & "Number of OK Points (" & fpercExcellent + 1.0# & "-" & fpercPoor & "% difference): " & fNumOK & vbNewLine
+        sCpCvreport = sCpCvreport & "Number of Poor Points (" & fpercPoor + 1.0# & "+% difference): " & fNumPoor & vbNewLine
 
         txtReport1.Text = txtReport1.Text & sCpCvreport & vbNewLine & vbNewLine
 
@@ -408,10 +407,10 @@ Public Class CompareLiteDetailedForm
         Next
 
         sGasNReport = "GasN Report" & vbNewLine & vbNewLine
-        sGasNReport = sGasNReport & "Number of comparable points: " & GasNCompAbsDiff & Chr(13) & Chr(10)
-        sGasNReport = sGasNReport & "Number of Excellent Points (0-" & fpercExcellent & "% difference): " & fNumExcellent & Chr(13) & Chr(10)
-        sGasNReport = sGasNReport & "Number of OK Points (" & fpercExcellent + 1.0# & "-" & fpercPoor & "% difference): " & fNumOK & Chr(13) & Chr(10)
-        sGasNReport = sGasNReport & "Number of Poor Points (" & fpercPoor + 1.0# & "+% difference): " & fNumPoor & Chr(13) & Chr(10)
+        sGasNReport = sGasNReport & "Number of comparable points: " & GasNCompAbsDiff & vbNewLine
+        sGasNReport = sGasNReport & "Number of Excellent Points (0-" & fpercExcellent & "% difference): " & fNumExcellent & vbNewLine
+        sGasNReport = sGasNReport & "Number of OK Points (" & fpercExcellent + 1.0# & "-" & fpercPoor & "% difference): " & fNumOK & vbNewLine
+        sGasNReport = sGasNReport & "Number of Poor Points (" & fpercPoor + 1.0# & "+% difference): " & fNumPoor & vbNewLine
 
         txtReport1.Text = txtReport1.Text & sGasNReport
 
@@ -434,10 +433,10 @@ Public Class CompareLiteDetailedForm
         Next
 
         sDensreport = "Density Report" & vbNewLine & vbNewLine
-        sDensreport = sDensreport & "Number of comparable points: " & DensCompAbsDiff & Chr(13) & Chr(10)
-        sDensreport = sDensreport & "Number of Excellent Points (0-" & fpercExcellent & "% difference): " & fNumExcellent & Chr(13) & Chr(10)
-        sDensreport = sDensreport & "Number of OK Points (" & fpercExcellent + 1.0# & "-" & fpercPoor & "% difference): " & fNumOK & Chr(13) & Chr(10)
-        sDensreport = sDensreport & "Number of Poor Points (" & fpercPoor + 1.0# & "+% difference): " & fNumPoor & Chr(13) & Chr(10)
+        sDensreport = sDensreport & "Number of comparable points: " & DensCompAbsDiff & vbNewLine
+        sDensreport = sDensreport & "Number of Excellent Points (0-" & fpercExcellent & "% difference): " & fNumExcellent & vbNewLine
+        sDensreport = sDensreport & "Number of OK Points (" & fpercExcellent + 1.0# & "-" & fpercPoor & "% difference): " & fNumOK & vbNewLine
+        sDensreport = sDensreport & "Number of Poor Points (" & fpercPoor + 1.0# & "+% difference): " & fNumPoor & vbNewLine
 
         txtReport2.Text = txtReport2.Text & sDensreport & vbNewLine & vbNewLine
 
@@ -459,10 +458,10 @@ Public Class CompareLiteDetailedForm
         Next
 
         sSoSreport = "Speed of Sound Report" & vbNewLine & vbNewLine
-        sSoSreport = sSoSreport & "Number of comparable points: " & SoSCompAbsDiff & Chr(13) & Chr(10)
-        sSoSreport = sSoSreport & "Number of Excellent Points (0-" & fpercExcellent & "% difference): " & fNumExcellent & Chr(13) & Chr(10)
-        sSoSreport = sSoSreport & "Number of OK Points (" & fpercExcellent + 1.0# & "-" & fpercPoor & "% difference): " & fNumOK & Chr(13) & Chr(10)
-        sSoSreport = sSoSreport & "Number of Poor Points (" & fpercPoor + 1.0# & "+% difference): " & fNumPoor & Chr(13) & Chr(10)
+        sSoSreport = sSoSreport & "Number of comparable points: " & SoSCompAbsDiff & vbNewLine
+        sSoSreport = sSoSreport & "Number of Excellent Points (0-" & fpercExcellent & "% difference): " & fNumExcellent & vbNewLine
+        sSoSreport = sSoSreport & "Number of OK Points (" & fpercExcellent + 1.0# & "-" & fpercPoor & "% difference): " & fNumOK & vbNewLine
+        sSoSreport = sSoSreport & "Number of Poor Points (" & fpercPoor + 1.0# & "+% difference): " & fNumPoor & vbNewLine
 
         txtReport2.Text = txtReport2.Text & sSoSreport
 

@@ -140,11 +140,11 @@ Public Class CompareLiteDetailedForm
         Dim LiteCalculationMethod As Boolean
         Dim i As Integer
         Dim ctrConverge As Integer
-        Dim ZCompAbsDiff As Integer
-        Dim CpCvCompAbsDiff As Integer
-        Dim GasNCompAbsDiff As Integer
-        Dim DensCompAbsDiff As Integer
-        Dim SoSCompAbsDiff As Integer
+        Dim ZNumComparable As Integer
+        Dim CpCvNumComparable As Integer
+        Dim GasNNumComparable As Integer
+        Dim DensNumComparable As Integer
+        Dim SoSNumComparable As Integer
         Dim fNumExcellent, fNumOK, fNumPoor As Integer
         Dim sZreport As String
         Dim sCpCvreport As String
@@ -299,7 +299,7 @@ Public Class CompareLiteDetailedForm
                 ' ratio infinite or NaN, which fails both later tests and counts as Poor.
                 fZDiffs(i) = fZAACOMes(i) / fZ2Calc(i) * 100.0#
                 fZDiffs(i) = Math.Abs(fZDiffs(i) - 100.0#)
-                ZCompAbsDiff = ZCompAbsDiff + 1
+                ZNumComparable = ZNumComparable + 1
             Else
                 fZDiffs(i) = 999999
             End If
@@ -308,7 +308,7 @@ Public Class CompareLiteDetailedForm
             If fCpCvCalc(i) <> 999999 And fCpCvAACOMes(i) <> 999999 Then
                 fCpCvDiffs(i) = fCpCvAACOMes(i) / fCpCvCalc(i) * 100.0#
                 fCpCvDiffs(i) = Math.Abs(fCpCvDiffs(i) - 100.0#)
-                CpCvCompAbsDiff = CpCvCompAbsDiff + 1
+                CpCvNumComparable = CpCvNumComparable + 1
             Else
                 fCpCvDiffs(i) = 999999
             End If
@@ -317,7 +317,7 @@ Public Class CompareLiteDetailedForm
             If fGasNCalc(i) <> 999999 And fGasNAACOMes(i) <> 999999 Then
                 fGasNDiffs(i) = fGasNAACOMes(i) / fGasNCalc(i) * 100.0#
                 fGasNDiffs(i) = Math.Abs(fGasNDiffs(i) - 100.0#)
-                GasNCompAbsDiff = GasNCompAbsDiff + 1
+                GasNNumComparable = GasNNumComparable + 1
             Else
                 fGasNDiffs(i) = 999999
             End If
@@ -326,7 +326,7 @@ Public Class CompareLiteDetailedForm
             If fDensCalc(i) <> 999999 And fDensAACOMes(i) <> 999999 Then
                 fDensDiffs(i) = fDensAACOMes(i) / fDensCalc(i) * 100.0#
                 fDensDiffs(i) = Math.Abs(fDensDiffs(i) - 100.0#)
-                DensCompAbsDiff = DensCompAbsDiff + 1
+                DensNumComparable = DensNumComparable + 1
             Else
                 fDensDiffs(i) = 999999
             End If
@@ -335,7 +335,7 @@ Public Class CompareLiteDetailedForm
             If fSoSCalc(i) <> 999999 And fSoSAACOMes(i) <> 999999 Then
                 fSoSDiffs(i) = fSoSAACOMes(i) / fSoSCalc(i) * 100.0#
                 fSoSDiffs(i) = Math.Abs(fSoSDiffs(i) - 100.0#)
-                SoSCompAbsDiff = SoSCompAbsDiff + 1
+                SoSNumComparable = SoSNumComparable + 1
             Else
                 fSoSDiffs(i) = 999999
             End If
@@ -359,7 +359,7 @@ Public Class CompareLiteDetailedForm
 
         sZreport = "Gas Compressibility (Z-value) Report" & vbNewLine & vbNewLine
         ' Counts only points where both models returned values for this property.
-        sZreport = sZreport & "Number of comparable points: " & ZCompAbsDiff & vbNewLine
+        sZreport = sZreport & "Number of comparable points: " & ZNumComparable & vbNewLine
         sZreport = sZreport & "Number of Excellent Points (0-" & fpercExcellent & "% difference): " & fNumExcellent & vbNewLine
         sZreport = sZreport & "Number of OK Points (" & fpercExcellent + 1.0# & "-" & fpercPoor & "% difference): " & fNumOK & vbNewLine
         sZreport = sZreport & "Number of Poor Points (" & fpercPoor + 1.0# & "+% difference): " & fNumPoor & vbNewLine
@@ -382,7 +382,7 @@ Public Class CompareLiteDetailedForm
         Next
 
         sCpCvreport = "Gas CpCv Report" & vbNewLine & vbNewLine
-        sCpCvreport = sCpCvreport & "Number of comparable points: " & CpCvCompAbsDiff & vbNewLine
+        sCpCvreport = sCpCvreport & "Number of comparable points: " & CpCvNumComparable & vbNewLine
         sCpCvreport = sCpCvreport & "Number of Excellent Points (0-" & fpercExcellent & "% difference): " & fNumExcellent & vbNewLine
         sCpCvreport = sCpCvreport & "Number of OK Points (" & fpercExcellent + 1.0# & "-" & fpercPoor & "% difference): " & fNumOK & vbNewLine
         sCpCvreport = sCpCvreport & "Number of Poor Points (" & fpercPoor + 1.0# & "+% difference): " & fNumPoor & vbNewLine
@@ -407,7 +407,7 @@ Public Class CompareLiteDetailedForm
         Next
 
         sGasNReport = "GasN Report" & vbNewLine & vbNewLine
-        sGasNReport = sGasNReport & "Number of comparable points: " & GasNCompAbsDiff & vbNewLine
+        sGasNReport = sGasNReport & "Number of comparable points: " & GasNNumComparable & vbNewLine
         sGasNReport = sGasNReport & "Number of Excellent Points (0-" & fpercExcellent & "% difference): " & fNumExcellent & vbNewLine
         sGasNReport = sGasNReport & "Number of OK Points (" & fpercExcellent + 1.0# & "-" & fpercPoor & "% difference): " & fNumOK & vbNewLine
         sGasNReport = sGasNReport & "Number of Poor Points (" & fpercPoor + 1.0# & "+% difference): " & fNumPoor & vbNewLine
@@ -433,7 +433,7 @@ Public Class CompareLiteDetailedForm
         Next
 
         sDensreport = "Density Report" & vbNewLine & vbNewLine
-        sDensreport = sDensreport & "Number of comparable points: " & DensCompAbsDiff & vbNewLine
+        sDensreport = sDensreport & "Number of comparable points: " & DensNumComparable & vbNewLine
         sDensreport = sDensreport & "Number of Excellent Points (0-" & fpercExcellent & "% difference): " & fNumExcellent & vbNewLine
         sDensreport = sDensreport & "Number of OK Points (" & fpercExcellent + 1.0# & "-" & fpercPoor & "% difference): " & fNumOK & vbNewLine
         sDensreport = sDensreport & "Number of Poor Points (" & fpercPoor + 1.0# & "+% difference): " & fNumPoor & vbNewLine
@@ -458,7 +458,7 @@ Public Class CompareLiteDetailedForm
         Next
 
         sSoSreport = "Speed of Sound Report" & vbNewLine & vbNewLine
-        sSoSreport = sSoSreport & "Number of comparable points: " & SoSCompAbsDiff & vbNewLine
+        sSoSreport = sSoSreport & "Number of comparable points: " & SoSNumComparable & vbNewLine
         sSoSreport = sSoSreport & "Number of Excellent Points (0-" & fpercExcellent & "% difference): " & fNumExcellent & vbNewLine
         sSoSreport = sSoSreport & "Number of OK Points (" & fpercExcellent + 1.0# & "-" & fpercPoor & "% difference): " & fNumOK & vbNewLine
         sSoSreport = sSoSreport & "Number of Poor Points (" & fpercPoor + 1.0# & "+% difference): " & fNumPoor & vbNewLine

@@ -139,7 +139,7 @@ Public Class CompareLiteDetailedForm
     Private Sub cmdUpdate_Click(sender As System.Object, e As System.EventArgs) Handles cmdUpdate.Click
         Dim LiteCalculationMethod As Boolean
         Dim i As Integer
-        Dim ctrConverge As Integer
+        Dim ctrProgress As Integer
         Dim ZNumComparable As Integer
         Dim CpCvNumComparable As Integer
         Dim GasNNumComparable As Integer
@@ -228,8 +228,8 @@ Public Class CompareLiteDetailedForm
             ' The threshold is a floating division, e.g. 100 points gives 20. The counter then
             ' steps the bar once per 22 calls, so two passes of 100 points step it 9 times, within
             ' Maximum 10. The counter is not reset between passes.
-            If ctrConverge > iNumPoints * 2 / 10 Then
-                ctrConverge = 0
+            If ctrProgress > iNumPoints * 2 / 10 Then
+                ctrProgress = 0
                 ' Stepping forward, back and forward again makes the bar draw the new value at
                 ' once instead of animating toward it.
                 ProgressBar1.Value = ProgressBar1.Value + 1
@@ -237,7 +237,7 @@ Public Class CompareLiteDetailedForm
                 ProgressBar1.Value = ProgressBar1.Value + 1
                 Application.DoEvents()
             Else
-                ctrConverge = ctrConverge + 1
+                ctrProgress = ctrProgress + 1
             End If
             ' Escape is only seen every 10 points, after DoEvents lets the KeyDown handler run. A
             ' cancel returns before the Diffs arrays are rebuilt and leaves Copy Raw Data
@@ -261,14 +261,14 @@ Public Class CompareLiteDetailedForm
         AppSettings.SetNormalCompositionWithUnits(tempCalc)
         For k = 0 To fPres.Count - 1
             GetNewResults(tempCalc, fPres(k), fTemp(k), fZAACOMes(k), fCpCvAACOMes(k), fGasNAACOMes(k), fDensAACOMes(k), fSoSAACOMes(k))
-            If ctrConverge > iNumPoints * 2 / 10 Then
-                ctrConverge = 0
+            If ctrProgress > iNumPoints * 2 / 10 Then
+                ctrProgress = 0
                 ProgressBar1.Value = ProgressBar1.Value + 1
                 ProgressBar1.Value = ProgressBar1.Value - 1
                 ProgressBar1.Value = ProgressBar1.Value + 1
                 Application.DoEvents()
             Else
-                ctrConverge = ctrConverge + 1
+                ctrProgress = ctrProgress + 1
             End If
             If k Mod 10 = 0 Then
                 Application.DoEvents()

@@ -18,7 +18,7 @@ Public Class CompareLiteDetailedForm
     ''' the pass run with optDetailed checked, and the AACOMes lists hold the pass run with optLite
     ''' checked.
     ''' </summary>
-    Private fZ2Calc As List(Of Double) = New List(Of Double)
+    Private fZCalc As List(Of Double) = New List(Of Double)
     Private fZAACOMes As List(Of Double) = New List(Of Double)
     Private fCpCvCalc As List(Of Double) = New List(Of Double)
     Private fCpCvAACOMes As List(Of Double) = New List(Of Double)
@@ -58,16 +58,16 @@ Public Class CompareLiteDetailedForm
         sDataSet &= "Detailed-Density (g/cm3)" & vbTab & "Lite-Density (g/cm3)" & vbTab & "Density Results (% difference)" & vbTab
         sDataSet &= "Detailed-Speed of Sound (m/s)" & vbTab & "Lite-Speed of Sound (m/s)" & vbTab & "Speedof Sound Results (% difference)" & vbTab
         sDataSet &= vbNewLine
-        ' All lists have the same length as fZ2Calc, and the Diffs arrays match it after a
+        ' All lists have the same length as fZCalc, and the Diffs arrays match it after a
         ' completed run.
-        For ii = 0 To fZ2Calc.Count - 1
+        For ii = 0 To fZCalc.Count - 1
 
             sDataSet &= fPres(ii) & vbTab & fTemp(ii) & vbTab
 
             ' A failed model on either side shows N/A for all three columns of that property.
             ' Differences are written to one decimal.
-            If fZ2Calc(ii) <> 999999 And fZAACOMes(ii) <> 999999 Then
-                sDataSet &= fZ2Calc(ii) & vbTab & fZAACOMes(ii) & vbTab & Format(fZDiffs(ii), "####0.0") & vbTab
+            If fZCalc(ii) <> 999999 And fZAACOMes(ii) <> 999999 Then
+                sDataSet &= fZCalc(ii) & vbTab & fZAACOMes(ii) & vbTab & Format(fZDiffs(ii), "####0.0") & vbTab
             Else
                 sDataSet &= "N/A" & vbTab & "N/A" & vbTab & "N/A" & vbTab
             End If
@@ -157,7 +157,7 @@ Public Class CompareLiteDetailedForm
         ' Diffs arrays.
         cmdRawData.Enabled = False
 
-        fZ2Calc = New List(Of Double)
+        fZCalc = New List(Of Double)
         fZAACOMes = New List(Of Double)
         fCpCvCalc = New List(Of Double)
         fCpCvAACOMes = New List(Of Double)
@@ -196,7 +196,7 @@ Public Class CompareLiteDetailedForm
             fDensAACOMes.Add(0.0#)
             fSoSAACOMes.Add(0.0#)
             fZAACOMes.Add(0.0#)
-            fZ2Calc.Add(0.0#)
+            fZCalc.Add(0.0#)
             fCpCvCalc.Add(0.0#)
             fGasNCalc.Add(0.0#)
             fDensCalc.Add(0.0#)
@@ -224,7 +224,7 @@ Public Class CompareLiteDetailedForm
         tempCalc.SetDryCompoundIDs(AppSettings.sFromComDBFile)
         AppSettings.SetNormalCompositionWithUnits(tempCalc)
         For k = 0 To fPres.Count - 1
-            GetNewResults(tempCalc, fPres(k), fTemp(k), fZ2Calc(k), fCpCvCalc(k), fGasNCalc(k), fDensCalc(k), fSoSCalc(k))
+            GetNewResults(tempCalc, fPres(k), fTemp(k), fZCalc(k), fCpCvCalc(k), fGasNCalc(k), fDensCalc(k), fSoSCalc(k))
             ' The threshold is a floating division, e.g. 100 points gives 20. The counter then
             ' steps the bar once per 22 calls, so two passes of 100 points step it 9 times, within
             ' Maximum 10. The counter is not reset between passes.
@@ -292,12 +292,12 @@ Public Class CompareLiteDetailedForm
 
         For i = 0 To fZDiffs.Count - 1
             'Don't run any comparisons if either value is a null
-            If fZ2Calc(i) <> 999999 And fZAACOMes(i) <> 999999 Then
+            If fZCalc(i) <> 999999 And fZAACOMes(i) <> 999999 Then
                 ' Gives the lite value as a percent of the detailed one, e.g. detailed 0.90 and
                 ' lite 0.918 give 102, so the difference is 2.0 and counts as Excellent. Detailed
                 ' 1.0 and lite 0.96 give 4.0, which counts as OK. A zero detailed value makes the
                 ' ratio infinite or NaN, which fails both later tests and counts as Poor.
-                fZDiffs(i) = fZAACOMes(i) / fZ2Calc(i) * 100.0#
+                fZDiffs(i) = fZAACOMes(i) / fZCalc(i) * 100.0#
                 fZDiffs(i) = Math.Abs(fZDiffs(i) - 100.0#)
                 ZNumComparable = ZNumComparable + 1
             Else
@@ -479,7 +479,7 @@ Public Class CompareLiteDetailedForm
         ' c1 is below c0, the result lies between them the other way round.
         Return c0 + (Rnd() * (c1 - c0))
     End Function
-    Private Sub GetNewResults(tempCalc As SFAStreamCalculator.SFAStreamCalculator, pres As Double, temp As Double, ByRef Z As Double, ByRef CpCv As Double, ByRef GasN As Double, ByRef Density As Double, ByRef zSoS As Double)
+    Private Sub GetNewResults(tempCalc As SFAStreamCalculator.SFAStreamCalculator, pres As Double, temp As Double, ByRef Z As Double, ByRef CpCv As Double, ByRef GasN As Double, ByRef Density As Double, ByRef SoS As Double)
         If AppSettings.bCompoundsIsDry Then
             tempCalc.SetDryCompoundAmounts(AppSettings.sCompoundVals)
         Else
@@ -490,7 +490,7 @@ Public Class CompareLiteDetailedForm
         If AppHost.MainForms.MainForm.cmbRelHumidity.SelectedIndex <> (AppHost.MainForms.MainForm.cmbRelHumidity.Items.Count - 1) AndAlso Val(AppHost.MainForms.MainForm.cmbRelHumidity.Text) > 0.0# Then
             If AppHost.MainForms.MainForm.optDetailed.Checked Then
                 If Not AppHost.MainForms.MainForm.SetMixtureToAirSatContDetailed(tempCalc, temp, pres, Val(AppHost.MainForms.MainForm.cmbRelHumidity.Text)) Then
-                    Z = 999999 : CpCv = 999999 : GasN = 999999 : Density = 999999 : zSoS = 999999
+                    Z = 999999 : CpCv = 999999 : GasN = 999999 : Density = 999999 : SoS = 999999
                     Exit Sub
                 End If
 
@@ -515,14 +515,14 @@ Public Class CompareLiteDetailedForm
             ' GasN takes a second pressure 5% above the point, e.g. 10 atm gives 10.5.
             GasN = tempCalc.GasN(calcPress * 1.05)
             Density = tempCalc.GasDensity
-            zSoS = tempCalc.GasSoundSpeed
+            SoS = tempCalc.GasSoundSpeed
 
         Catch ex As Exception
             Z = 999999
             CpCv = 999999
             GasN = 999999
             Density = 999999
-            zSoS = 999999
+            SoS = 999999
         End Try
     End Sub
     Private Sub frmCompareLitevsDetailed_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

@@ -1,8 +1,8 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' Each job through the program's own forms, as the main window's menu opens them, then the rules
-''' that the jobs rest on. Settings go to a temporary application-data folder.
+''' Each task of the program through its own forms, as the main window's menu opens them, then the
+''' rules that those tasks rest on. Settings go to a temporary application-data folder.
 ''' </summary>
 Public Class FormTests
     Implements IDisposable
